@@ -219,7 +219,7 @@ Public Class TdsServer
     Private Shared Function ReadValue(ByVal reader As BinaryReader) As Object
         Dim type As Byte = reader.ReadByte()
         Select Case type
-            Case &H26, &H68, &H6E, &H6F, &H6D ' INTN, BITN, MONEYN, DATETIMN, FLTN
+            Case &H26, &H68, &H6E, &H6F ' INTN, BITN, MONEYN, DATETIMN
                 reader.ReadByte()
                 Dim length As Integer = reader.ReadByte()
                 If length = 0 Then Return DBNull.Value
@@ -232,7 +232,6 @@ Public Class TdsServer
                             Case Else : Return reader.ReadInt64()
                         End Select
                     Case &H68 : Return reader.ReadByte() <> 0
-                    Case &H6D : Return If(length = 4, CDbl(reader.ReadSingle()), reader.ReadDouble())
                     Case &H6E
                         If length = 4 Then Return reader.ReadInt32() / 10000D
                         Dim high As Long = reader.ReadInt32()
@@ -241,10 +240,9 @@ Public Class TdsServer
                         Dim days As Integer = reader.ReadInt32()
                         Return New SqlDateTime(days, CInt(reader.ReadUInt32())).Value
                 End Select
-            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD ' NVARCHAR, NCHAR, VARCHAR, CHAR, VARBINARY, BINARY
+            Case &HE7, &HEF, &HA5 ' NVARCHAR, NCHAR, VARBINARY
                 Dim maxLength As Integer = reader.ReadUInt16()
-                Dim isText As Boolean = type <> &HA5 AndAlso type <> &HAD
-                If isText Then reader.ReadBytes(5)
+                If type <> &HA5 Then reader.ReadBytes(5)
                 Dim data As Byte()
                 If maxLength = &HFFFF Then
                     data = ReadPlp(reader)
@@ -253,9 +251,9 @@ Public Class TdsServer
                     data = If(length = &HFFFF, Nothing, reader.ReadBytes(length))
                 End If
                 Return Decode(data, type)
-            Case &H22, &H63, &H23 ' IMAGE, NTEXT, TEXT
+            Case &H22, &H63 ' IMAGE, NTEXT
                 reader.ReadInt32()
-                If type <> &H22 Then reader.ReadBytes(5)
+                If type = &H63 Then reader.ReadBytes(5)
                 Dim length As Integer = reader.ReadInt32()
                 Return Decode(If(length = -1, Nothing, reader.ReadBytes(length)), type)
             Case Else
@@ -276,11 +274,8 @@ Public Class TdsServer
 
     Private Shared Function Decode(ByVal data As Byte(), ByVal type As Byte) As Object
         If data Is Nothing Then Return DBNull.Value
-        Select Case type
-            Case &HE7, &HEF, &H63 : Return Encoding.Unicode.GetString(data)
-            Case &HA7, &HAF, &H23 : Return Encoding.Default.GetString(data)
-            Case Else : Return data
-        End Select
+        If type = &HA5 OrElse type = &H22 Then Return data
+        Return Encoding.Unicode.GetString(data)
     End Function
 
     Private Shared Sub WriteResults(ByVal reply As Stream, ByVal results As List(Of StatementResult), ByVal doneToken As Byte)
