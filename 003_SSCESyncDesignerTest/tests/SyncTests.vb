@@ -26,7 +26,7 @@ Public Class SyncTests
                1, "Davolio", "Nancy", New Date(1948, 12, 8), New Byte() {1, 2, 3}, New String("n"c, 5000))
         Server("INSERT INTO Products (ProductID, ProductName, UnitPrice, UnitsInStock, Discontinued, LastEditDate, CreationDate) VALUES (@p0, @p1, @p2, @p3, @p4, GETUTCDATE(), GETUTCDATE())", 1, "Chai", 18.5D, CShort(39), False)
         Server("INSERT INTO Shippers (ShipperID, CompanyName, Phone, LastEditDate, CreationDate) VALUES (@p0, @p1, @p2, GETUTCDATE(), GETUTCDATE())", 1, "Speedy Express", "(503) 555-9831")
-        Server("INSERT INTO Shippers (ShipperID, CompanyName, Phone, LastEditDate, CreationDate) VALUES (@p0, @p1, @p2, GETUTCDATE(), GETUTCDATE())", 2, "United Package", "(503) 555-3199")
+        Server("INSERT INTO Shippers (CompanyName, Phone, LastEditDate, CreationDate) VALUES (@p0, @p1, GETUTCDATE(), GETUTCDATE())", "United Package", "(503) 555-3199")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -76,7 +76,7 @@ Public Class SyncTests
         Assert.Equal(5000, employee.Notes.Length)
         Assert.Equal(18.5D, CDec(data.Products.Rows(0)("UnitPrice")))
         Assert.Equal(39S, CShort(data.Products.Rows(0)("UnitsInStock")))
-        Assert.Equal(2, data.Shippers.Rows.Count)
+        Assert.Equal("United Package", Client().Tables("Shippers").Rows.Find(2)("CompanyName"))
         Assert.Equal(New String() {"CustomerID"}, Client().Tables("Customers").PrimaryKey.Select(Function(column) column.ColumnName))
     End Sub
 

@@ -1,7 +1,8 @@
 ' Stand-in for SQL Server (not SQL Server itself): runs T-SQL on SQLite through Mono.Data.Sqlite.
 ' Only what SQLite can't read is rewritten: a database.schema. prefix, SET IDENTITY_INSERT,
-' SET @p = @@rowcount (the output parameter @p gets the count of the statement before it) and
-' GETUTCDATE(). Every datetime is stored as text in one sortable format, DateFormat.
+' SET @p = @@rowcount (the output parameter @p gets the count of the statement before it),
+' GETUTCDATE() and an int IDENTITY primary key, which becomes INTEGER so that SQLite gives a row
+' inserted without it the next number after the highest key. Every datetime is stored as text in one sortable format, DateFormat.
 Imports System.Data.SqlTypes
 Imports System.Globalization
 Imports System.IO
@@ -42,6 +43,7 @@ Public Class SqlEngine
     Private Shared ReadOnly IdentityInsert As New Regex("SET\s+IDENTITY_INSERT\s+\S+\s+(ON|OFF)", RegexOptions.IgnoreCase)
     Private Shared ReadOnly ThreePartPrefix As New Regex("(\[\w+\]|\w+)\.(\[\w+\]|\w+)\.(?=[\[\w])")
     Private Shared ReadOnly UtcNow As New Regex("GETUTCDATE\s*\(\s*\)", RegexOptions.IgnoreCase)
+    Private Shared ReadOnly IdentityKey As New Regex("\bint\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(?=[^,]*PRIMARY\s+KEY)", RegexOptions.IgnoreCase)
     Private Shared ReadOnly DateText As New Regex("^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d\.\d{3}$")
 
     Private ReadOnly _connection As SqliteConnection
@@ -63,7 +65,7 @@ Public Class SqlEngine
     ' Runs the SQL with the given parameters; outputs gets each @p of SET @p = @@rowcount.
     Public Function Execute(ByVal sql As String, ByVal parameters As IDictionary(Of String, Object), ByVal outputs As IDictionary(Of String, Integer)) As List(Of StatementResult)
         Dim text As String = ThreePartPrefix.Replace(IdentityInsert.Replace(sql, ""), "")
-        text = UtcNow.Replace(text, "'" & FormatDate(Date.UtcNow) & "'")
+        text = IdentityKey.Replace(UtcNow.Replace(text, "'" & FormatDate(Date.UtcNow) & "'"), "INTEGER")
         Dim pieces As String() = RowCountAssignment.Split(text)
         Dim results As New List(Of StatementResult)
         Dim lastCount As Integer = 0
