@@ -51,7 +51,7 @@ Public Class EmployeesSyncAdapter
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@CreationDate", System.Data.SqlDbType.DateTime))
         ' @sync_rowcount is how the provider learns whether the write took effect. Every write
         ' command has to set it.
-        Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.DeleteCommand = New System.Data.SqlClient.SqlCommand()
         ' The row is removed only if the server copy has not been edited since the client's last
         ' download, or if the provider forces the write. Otherwise, or if the row is already gone,
@@ -64,7 +64,7 @@ Public Class EmployeesSyncAdapter
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@EmployeeID", System.Data.SqlDbType.Int))
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.UpdateCommand = New System.Data.SqlClient.SqlCommand()
         ' This uses the same guard as the delete. CreationDate is not in the SET list, so the row
         ' keeps its original creation time and stays out of later insert windows.
@@ -98,7 +98,7 @@ Public Class EmployeesSyncAdapter
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@EmployeeID", System.Data.SqlDbType.Int))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.SelectConflictDeletedRowsCommand = New System.Data.SqlClient.SqlCommand()
         ' This is used during conflict handling to tell whether the server has deleted the row.
         ' The tombstone table is not qualified with NwindOCS.dbo, so it is found in the

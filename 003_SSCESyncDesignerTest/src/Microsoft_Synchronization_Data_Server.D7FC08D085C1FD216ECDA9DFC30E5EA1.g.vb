@@ -20,7 +20,7 @@ Public Class ShippersSyncAdapter
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Phone", Global.System.Data.SqlDbType.NVarChar))
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LastEditDate", Global.System.Data.SqlDbType.DateTime))
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CreationDate", Global.System.Data.SqlDbType.DateTime))
-        Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int))
+        Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int) With {.Direction = Global.System.Data.ParameterDirection.Output})
         Me.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand
         Me.DeleteCommand.CommandText = "DELETE FROM NwindOCS.dbo.Shippers WHERE ([ShipperID] = @ShipperID) AND (@sync_"& _ 
             "force_write = 1 OR ([LastEditDate] <= @sync_last_received_anchor)) SET @sync_ro"& _ 
@@ -29,7 +29,7 @@ Public Class ShippersSyncAdapter
         Me.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ShipperID", Global.System.Data.SqlDbType.Int))
         Me.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_force_write", Global.System.Data.SqlDbType.Bit))
         Me.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.DateTime))
-        Me.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int))
+        Me.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int) With {.Direction = Global.System.Data.ParameterDirection.Output})
         Me.UpdateCommand = New Global.System.Data.SqlClient.SqlCommand
         Me.UpdateCommand.CommandText = "UPDATE NwindOCS.dbo.Shippers SET [CompanyName] = @CompanyName, [Phone] = @Phone"& _ 
             ", [LastEditDate] = @LastEditDate WHERE ([ShipperID] = @ShipperID) AND (@sync_fo"& _ 
@@ -42,7 +42,7 @@ Public Class ShippersSyncAdapter
         Me.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ShipperID", Global.System.Data.SqlDbType.Int))
         Me.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_force_write", Global.System.Data.SqlDbType.Bit))
         Me.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.DateTime))
-        Me.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int))
+        Me.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_rowcount", Global.System.Data.SqlDbType.Int) With {.Direction = Global.System.Data.ParameterDirection.Output})
         Me.SelectConflictDeletedRowsCommand = New Global.System.Data.SqlClient.SqlCommand
         Me.SelectConflictDeletedRowsCommand.CommandText = "SELECT [ShipperID], [DeletionDate] FROM [Shippers_Tombstone] WHERE ([ShipperID] ="& _ 
             " @ShipperID)"
@@ -168,7 +168,8 @@ Public Class NwindOCSServerSyncProvider
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitializeNewAnchorCommand()
         Me.SelectNewAnchorCommand = New Global.System.Data.SqlClient.SqlCommand
-        Me.SelectNewAnchorCommand.CommandText = "select GETUTCDATE() as anchor"
+        Me.SelectNewAnchorCommand.CommandText = "select @sync_new_received_anchor = GETUTCDATE()"
         Me.SelectNewAnchorCommand.CommandType = Global.System.Data.CommandType.Text
+        Me.SelectNewAnchorCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.DateTime) With {.Direction = Global.System.Data.ParameterDirection.Output})
     End Sub
 End Class

@@ -136,7 +136,7 @@ Public Class CustomersSyncAdapter
 		MyBase.InsertCommand.Parameters.Add(New SqlParameter("@Fax", SqlDbType.NVarChar))
 		MyBase.InsertCommand.Parameters.Add(New SqlParameter("@LastEditDate", SqlDbType.DateTime))
 		MyBase.InsertCommand.Parameters.Add(New SqlParameter("@CreationDate", SqlDbType.DateTime))
-		MyBase.InsertCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int))
+		MyBase.InsertCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int) With {.Direction = ParameterDirection.Output})
 
 		MyBase.DeleteCommand = New SqlCommand
 		MyBase.DeleteCommand.CommandText = "DELETE FROM NwindOCS.dbo.Customers WHERE ([CustomerID] = @CustomerID) AND (@sy"& _ 
@@ -146,7 +146,7 @@ Public Class CustomersSyncAdapter
 		MyBase.DeleteCommand.Parameters.Add(New SqlParameter("@CustomerID", SqlDbType.NChar))
 		MyBase.DeleteCommand.Parameters.Add(New SqlParameter("@sync_force_write", SqlDbType.Bit))
 		MyBase.DeleteCommand.Parameters.Add(New SqlParameter("@sync_last_received_anchor", SqlDbType.DateTime))
-		MyBase.DeleteCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int))
+		MyBase.DeleteCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int) With {.Direction = ParameterDirection.Output})
 
 		MyBase.UpdateCommand = New SqlCommand
 		MyBase.UpdateCommand.CommandText = "UPDATE NwindOCS.dbo.Customers SET [CompanyName] = @CompanyName, [ContactName] ="& _ 
@@ -170,7 +170,7 @@ Public Class CustomersSyncAdapter
 		MyBase.UpdateCommand.Parameters.Add(New SqlParameter("@CustomerID", SqlDbType.NChar))
 		MyBase.UpdateCommand.Parameters.Add(New SqlParameter("@sync_force_write", SqlDbType.Bit))
 		MyBase.UpdateCommand.Parameters.Add(New SqlParameter("@sync_last_received_anchor", SqlDbType.DateTime))
-		MyBase.UpdateCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int))
+		MyBase.UpdateCommand.Parameters.Add(New SqlParameter("@sync_rowcount", SqlDbType.Int) With {.Direction = ParameterDirection.Output})
 
 		MyBase.SelectConflictDeletedRowsCommand = New SqlCommand
 		MyBase.SelectConflictDeletedRowsCommand.CommandText = "SELECT [CustomerID], [DeletionDate] FROM [Customers_Tombstone] WHERE ([CustomerI"& _ 

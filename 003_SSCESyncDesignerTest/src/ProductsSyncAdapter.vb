@@ -40,7 +40,7 @@ Public Class ProductsSyncAdapter
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@Discontinued", System.Data.SqlDbType.Bit))
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@LastEditDate", System.Data.SqlDbType.DateTime))
         Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@CreationDate", System.Data.SqlDbType.DateTime))
-        Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.InsertCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.DeleteCommand = New System.Data.SqlClient.SqlCommand()
         ' The delete happens only if the product is unchanged on the server since the client's
         ' last download, or if the write is forced. A count of 0 marks a conflict.
@@ -51,7 +51,7 @@ Public Class ProductsSyncAdapter
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@ProductID", System.Data.SqlDbType.Int))
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.DeleteCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.UpdateCommand = New System.Data.SqlClient.SqlCommand()
         ' CreationDate is never rewritten here, so an updated product does not reappear in the
         ' inserts window.
@@ -76,7 +76,7 @@ Public Class ProductsSyncAdapter
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@ProductID", System.Data.SqlDbType.Int))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_force_write", System.Data.SqlDbType.Bit))
         Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", System.Data.SqlDbType.DateTime))
-        Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int))
+        Me.UpdateCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@sync_rowcount", System.Data.SqlDbType.Int) With {.Direction = System.Data.ParameterDirection.Output})
         Me.SelectConflictDeletedRowsCommand = New System.Data.SqlClient.SqlCommand()
         ' This tombstone lookup is used for conflict handling. The table name is unqualified, so
         ' it is found in the connection's current database.

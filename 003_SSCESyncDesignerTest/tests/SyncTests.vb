@@ -103,19 +103,38 @@ Public Class SyncTests
                        database.Tables("Shippers").Rows.Add(10, "Federal Shipping", "(503) 555-9931")
                        database.Tables("Products").Rows.Find(1)("ProductName") = "Chai tea"
                        database.Tables("Employees").Rows.Find(1).Delete()
+                       database.Tables("Employees").Rows.Add(2, "Fuller", "Andrew")
+                       database.Tables("Products").Rows.Add(2, "Chang")("Discontinued") = False
+                       database.Tables("Customers").Rows.Add("COMMI", "Comercio Mineiro")
+                       database.Tables("Customers").Rows.Find("ALFKI")("City") = "Hamburg"
+                       database.Tables("Customers").Rows.Find("BONAP").Delete()
+                       database.Tables("Shippers").Rows.Find(1).Delete()
+                       database.Tables("Shippers").Rows.Find(2)("Phone") = "(503) 555-0000"
                    End Sub)
 
         Dim statistics As SyncStatistics = _agent.Synchronize()
 
-        Assert.Equal(3, statistics.UploadChangesApplied)
+        Assert.Equal(10, statistics.UploadChangesApplied)
         Assert.Equal(0, statistics.UploadChangesFailed)
         Assert.Equal("Federal Shipping", Server("SELECT CompanyName FROM Shippers WHERE ShipperID = @p0", 10))
         Assert.Equal("Chai tea", Server("SELECT ProductName FROM Products WHERE ProductID = @p0", 1))
-        Assert.Equal(0L, Server("SELECT COUNT(*) FROM Employees"))
+        Assert.Equal("Fuller", Server("SELECT LastName FROM Employees"))
+        Assert.Equal("Chang", Server("SELECT ProductName FROM Products WHERE ProductID = @p0", 2))
+        Assert.Equal("Comercio Mineiro", Server("SELECT CompanyName FROM Customers WHERE CustomerID = @p0", "COMMI"))
+        Assert.Equal("Hamburg", Server("SELECT City FROM Customers WHERE CustomerID = @p0", "ALFKI"))
+        Assert.Equal(2L, Server("SELECT COUNT(*) FROM Customers"))
+        Assert.Equal("(503) 555-0000", Server("SELECT Phone FROM Shippers WHERE ShipperID = @p0", 2))
+        Assert.Equal(2L, Server("SELECT COUNT(*) FROM Shippers"))
 
-        EditClient(Sub(database) database.Tables("Products").Rows.Find(1)("ProductName") = "Chai tea, 20 bags")
-        Assert.Equal(1, _agent.Synchronize().UploadChangesApplied)
+        EditClient(Sub(database)
+                       database.Tables("Products").Rows.Find(1)("ProductName") = "Chai tea, 20 bags"
+                       database.Tables("Products").Rows.Find(2).Delete()
+                       database.Tables("Employees").Rows.Find(2)("Title") = "Vice President, Sales"
+                   End Sub)
+        Assert.Equal(3, _agent.Synchronize().UploadChangesApplied)
         Assert.Equal("Chai tea, 20 bags", Server("SELECT ProductName FROM Products WHERE ProductID = @p0", 1))
+        Assert.Equal(1L, Server("SELECT COUNT(*) FROM Products"))
+        Assert.Equal("Vice President, Sales", Server("SELECT Title FROM Employees WHERE EmployeeID = @p0", 2))
     End Sub
 
     <Fact>

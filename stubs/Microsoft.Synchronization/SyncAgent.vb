@@ -33,8 +33,10 @@ Namespace Microsoft.Synchronization
             Dim anchors As DataTable = database.Tables(SqlCeClientSyncProvider.AnchorTableName)
             server.Connection.Open()
             Try
+                ' The new anchor comes back in the command's output parameter @sync_new_received_anchor.
                 server.SelectNewAnchorCommand.Connection = server.Connection
-                Dim newAnchor As Date = CDate(server.SelectNewAnchorCommand.ExecuteScalar())
+                server.SelectNewAnchorCommand.ExecuteNonQuery()
+                Dim newAnchor As Date = CDate(CType(server.SelectNewAnchorCommand.Parameters("@sync_new_received_anchor"), IDataParameter).Value)
                 For Each adapter As SyncAdapter In adapters
                     Dim anchorRow As DataRow = anchors.Rows.Find(adapter.TableName)
                     Dim lastAnchor As Object = If(anchorRow Is Nothing, DBNull.Value, anchorRow("LastReceivedAnchor"))
@@ -139,7 +141,6 @@ Namespace Microsoft.Synchronization
                     Case "sync_new_received_anchor"
                         parameter.Value = newAnchor
                     Case "sync_rowcount"
-                        parameter.Direction = ParameterDirection.Output
                         parameter.Value = DBNull.Value
                     Case Else
                         If row IsNot Nothing AndAlso row.Table.Columns.Contains(name) Then

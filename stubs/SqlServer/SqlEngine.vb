@@ -1,6 +1,7 @@
 ' Stand-in for SQL Server (not SQL Server itself): runs T-SQL on SQLite through Mono.Data.Sqlite.
 ' Only what SQLite can't read is rewritten: a database.schema. prefix, SET IDENTITY_INSERT,
 ' SET @p = @@rowcount (the output parameter @p gets the count of the statement before it),
+' SELECT @p = expression as a whole statement (the output parameter @p gets its value),
 ' GETUTCDATE() and an int IDENTITY primary key, which becomes INTEGER so that SQLite gives a row
 ' inserted without it the next number after the highest key. Every datetime is stored as text in one sortable format, DateFormat.
 Imports System.Data.SqlTypes
@@ -40,6 +41,7 @@ Public Class SqlEngine
     Public Const DateFormat As String = "yyyy-MM-dd HH:mm:ss.fff"
 
     Private Shared ReadOnly RowCountAssignment As New Regex("SET\s+(@\w+)\s*=\s*@@ROWCOUNT", RegexOptions.IgnoreCase)
+    Private Shared ReadOnly SelectAssignment As New Regex("^\s*SELECT\s+(@\w+)\s*=\s*(.+?)[\s;]*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
     Private Shared ReadOnly IdentityInsert As New Regex("SET\s+IDENTITY_INSERT\s+\S+\s+(ON|OFF)", RegexOptions.IgnoreCase)
     Private Shared ReadOnly ThreePartPrefix As New Regex("(\[\w+\]|\w+)\.(\[\w+\]|\w+)\.(?=[\[\w])")
     Private Shared ReadOnly UtcNow As New Regex("GETUTCDATE\s*\(\s*\)", RegexOptions.IgnoreCase)
@@ -59,11 +61,11 @@ Public Class SqlEngine
     End Function
 
     Public Sub RunScript(ByVal path As String)
-        Execute(File.ReadAllText(path), New Dictionary(Of String, Object), New Dictionary(Of String, Integer))
+        Execute(File.ReadAllText(path), New Dictionary(Of String, Object), New Dictionary(Of String, Object))
     End Sub
 
-    ' Runs the SQL with the given parameters; outputs gets each @p of SET @p = @@rowcount.
-    Public Function Execute(ByVal sql As String, ByVal parameters As IDictionary(Of String, Object), ByVal outputs As IDictionary(Of String, Integer)) As List(Of StatementResult)
+    ' Runs the SQL with the given parameters; outputs gets each @p of SET @p = @@rowcount and of SELECT @p = expression.
+    Public Function Execute(ByVal sql As String, ByVal parameters As IDictionary(Of String, Object), ByVal outputs As IDictionary(Of String, Object)) As List(Of StatementResult)
         Dim text As String = ThreePartPrefix.Replace(IdentityInsert.Replace(sql, ""), "")
         text = IdentityKey.Replace(UtcNow.Replace(text, "'" & FormatDate(Date.UtcNow) & "'"), "INTEGER")
         Dim pieces As String() = RowCountAssignment.Split(text)
@@ -72,7 +74,13 @@ Public Class SqlEngine
         SyncLock _connection
             For index As Integer = 0 To pieces.Length - 1 Step 2
                 If pieces(index).Trim().Trim(";"c).Trim() <> "" Then
-                    Dim result As StatementResult = Run(pieces(index), parameters)
+                    Dim assignment As Match = SelectAssignment.Match(pieces(index))
+                    Dim result As StatementResult = Run(If(assignment.Success, "SELECT " & assignment.Groups(2).Value, pieces(index)), parameters)
+                    If assignment.Success Then
+                        Dim value As Object = result.ResultSets(0).Rows(0)(0)
+                        outputs(assignment.Groups(1).Value) = If(result.ResultSets(0).Kinds(0) = ColumnKind.DateTime, ParseDate(value), value)
+                        result.ResultSets.Clear()
+                    End If
                     results.Add(result)
                     lastCount = result.Count
                 End If

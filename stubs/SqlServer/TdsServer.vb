@@ -156,7 +156,7 @@ Public Class TdsServer
     Private Sub Batch(ByVal message As Byte(), ByVal reply As Stream)
         Dim headers As Integer = BitConverter.ToInt32(message, 0)
         Dim sql As String = Encoding.Unicode.GetString(message, headers, message.Length - headers)
-        Dim outputs As New Dictionary(Of String, Integer)
+        Dim outputs As New Dictionary(Of String, Object)
         Try
             Dim results As List(Of StatementResult) = _engine.Execute(sql, New Dictionary(Of String, Object), outputs)
             WriteResults(reply, results, &HFD)
@@ -190,22 +190,21 @@ Public Class TdsServer
             End If
             ordinal += 1
         End While
-        Dim outputs As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+        Dim outputs As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Try
             Dim results As List(Of StatementResult) = _engine.Execute(sql, parameters, outputs)
             WriteResults(reply, results, &HFF)
             Dim writer As New BinaryWriter(reply, Encoding.Unicode)
             For Each output As KeyValuePair(Of String, Integer) In outputOrdinals
-                ' RETURNVALUE: ordinal, name, status, user type, flags, INTN(4), value.
+                ' RETURNVALUE: ordinal, name, status, user type, flags, DATETIMN(8) for a date else INTN(4), value.
+                Dim value As Object = Nothing
+                outputs.TryGetValue(output.Key, value)
+                Dim kind As ColumnKind = If(TypeOf value Is Date, ColumnKind.DateTime, ColumnKind.Int)
                 writer.Write(CByte(&HAC)) : writer.Write(CUShort(output.Value))
                 WriteBVarChar(writer, output.Key)
                 writer.Write(CByte(1)) : writer.Write(0) : writer.Write(CUShort(1))
-                writer.Write(CByte(&H26)) : writer.Write(CByte(4))
-                If outputs.ContainsKey(output.Key) Then
-                    writer.Write(CByte(4)) : writer.Write(outputs(output.Key))
-                Else
-                    writer.Write(CByte(0))
-                End If
+                writer.Write(If(kind = ColumnKind.DateTime, New Byte() {&H6F, 8}, New Byte() {&H26, 4}))
+                WriteColumnValue(writer, kind, value)
             Next
             writer.Flush()
             Done(reply, &HFE, 0, 0, 0)
